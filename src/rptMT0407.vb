@@ -130,7 +130,7 @@ Public Class rptMT0407
             txtPageNum.Visible = False
             lblHifun.Visible = False
         Else
-            txtPageTotal.Visible = False
+            txtPageTotal.Visible = True
             txtPageNum.Visible = True
             lblHifun.Visible = True
         End If
