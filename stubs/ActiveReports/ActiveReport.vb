@@ -5,7 +5,7 @@ Namespace DataDynamics.ActiveReports
 
     Public Class ActiveReport
         Private ReadOnly mSections As New List(Of Section)
-        ' Pages of each group occurrence (group name and first row), kept from the counting pass.
+        ' Pages of each group occurrence, kept from the counting pass.
         Private ReadOnly mSpan As New Dictionary(Of String, Integer)
         Private mDocument As Document.Document
         Private mOpen As List(Of GroupHeader)
@@ -90,7 +90,7 @@ Namespace DataDynamics.ActiveReports
         Private Sub Close(heads As List(Of GroupHeader), foots As List(Of GroupFooter), k As Integer)
             For i = heads.Count - 1 To k Step -1
                 Print(foots(i), DataSource.Rows(mRow))
-                mSpan(heads(i).Name & "#" & mFirstRow(heads(i))) = mDocument.Pages.Count - mFirstPage(heads(i)) + 1
+                mSpan(Occurrence(heads(i))) = mDocument.Pages.Count - mFirstPage(heads(i)) + 1
                 mOpen.Remove(heads(i))
             Next
         End Sub
@@ -134,8 +134,13 @@ Namespace DataDynamics.ActiveReports
                 Return mDocument.Pages.Count - mFirstPage(g) + 1
             End If
             Dim pages As Integer
-            mSpan.TryGetValue(g.Name & "#" & mFirstRow(g), pages)
+            mSpan.TryGetValue(Occurrence(g), pages)
             Return pages
+        End Function
+
+        ''' <summary>The key of the group's current occurrence in mSpan: its name and first row.</summary>
+        Private Function Occurrence(g As Section) As String
+            Return g.Name & "#" & mFirstRow(g)
         End Function
 
         Private Sub AddLine(s As Section)
