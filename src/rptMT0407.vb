@@ -117,8 +117,12 @@ Public Class rptMT0407
     End Sub
 
     Private Sub GroupHeader5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader5.AfterPrint
-        ' Both counters restart at each slip header, so every slip numbers its lines from 1.
+        ' The slip header prints again on each page of the slip: only the page's line count restarts here.
         mintLineCnt = 0
+    End Sub
+
+    Private Sub GroupFooter5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter5.AfterPrint
+        ' The slip has ended, so the next slip numbers its lines from 1.
         mintLineGyo = 0
     End Sub
 
