@@ -18,7 +18,7 @@ Public Class rptMT0407
         InitializeReport()
     End Sub
 
-    Private Sub rptMT0401_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub rptMT0407_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
         With GroupHeader1
             .DataField = "KUBN"
             .KeepTogether = True
